@@ -1,0 +1,289 @@
+Imports System.Data.Odbc
+Imports System.IO
+Imports System.Net
+Public Class Startmeny
+ 
+    Private Sub Startmeny_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Dim screenBounds As Rectangle = Screen.PrimaryScreen.WorkingArea
+        Me.Top = CInt(screenBounds.Height / 2 - Me.Height / 2)
+        Me.Left = CInt(screenBounds.Width / 2 - Me.Width / 2)
+        Ver.Text = "Version: " & vernr
+        Huvud.Text = Prognamn & " - " & "Startmeny"
+        datum.Text = MDlib.today
+        KlientIdl.Text = "KlientID:" & MDlib.KlientID
+        odbcsource.Text = "ODBCsource:" & MDlib.odbcsourcer
+        databas.Text = "Databasnamn:" & MDlib.databasnamn
+        Gnamn.Text = Firmanamn
+        TdTb.text = MDlib.today
+        'hampta menyversion
+        checkmeny = hamptaversion("DradariaMENY")
+
+        Cursor.Current = Cursors.WaitCursor
+        lasmenyversion()
+        ' jämför versioner
+        If checkmeny > menuversion Then
+            uppdateramenyprogram()
+
+        End If
+        Cursor.Current = Cursors.Default
+        If KlientID <> "LS" then
+            hamptamessage()
+        End If
+        If KlientID = "LS" Then
+            uppdateramenytext()
+        End If
+              
+
+    End Sub
+    Private Sub AvslutaK_Click(sender As Object, e As EventArgs) Handles AvslutaK.Click
+        Process.Start(sokvag & "DradariaMeny.exe")
+        Foretag.Close()
+        Me.Close()
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Kodregister.Show()
+    End Sub
+
+    Private Sub LoginK_Click(sender As Object, e As EventArgs) Handles LoginK.Click
+        Anställningsreg.Show()
+    End Sub
+
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        RapporterF.Show()
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        UtbetalningarF.Show()
+    End Sub
+
+    Private Sub TdTb_LostFocus(sender As Object, e As EventArgs) Handles TdTb.LostFocus
+        On Error GoTo L0
+        Dim Test As Date = TdTb.Text
+        Exit Sub
+L0:
+        TdTb.text = Format(Now, "yyyy-MM-dd")
+        today =Format(Now, "yyyy-MM-dd")
+    End Sub
+
+    Private Sub TdTb_TextChanged(sender As Object, e As EventArgs) Handles TdTb.TextChanged
+        today = TdTb.Text
+    End Sub
+    Private Sub Huvud_Click(sender As Object, e As EventArgs) Handles Huvud.Click
+        GrundinfoF.Show()
+        GrundinfoF.BringToFront()
+    End Sub
+    Public Function hamptaversion(ByVal kod As String)
+        Dim Logindatavadmin As String = "DradariaODBC"
+        Dim pwddatavadmin As String = "<db-password>"
+        Dim hittad As Object = ""
+
+        Dim mydatabase As String
+        Dim mypassword As String
+        Dim myconnectionstring As String
+        Dim MyConnection As Odbc.OdbcConnection
+        Dim Dr As Data.Odbc.OdbcDataReader
+        Dim MyCommand As Data.Odbc.OdbcCommand
+        Dim SqlCmd As String
+
+
+        mydatabase = Logindatavadmin
+        mypassword = pwddatavadmin
+
+
+        myconnectionstring = "DSN=" & mydatabase & "; Database=SiteInfo" & ";Uid=v2000" _
+            & ";Pwd=" & mypassword
+        MyConnection = New Data.Odbc.OdbcConnection(myconnectionstring)
+
+        MyConnection.Open()
+
+        SqlCmd = "SELECT * FROM ProgramVersionReg"
+        SqlCmd = SqlCmd & " WHERE "
+
+        SqlCmd = SqlCmd & " Programnamn = ?  "
+
+        Dim SqlQueryDR As Integer
+
+        MyCommand = New Data.Odbc.OdbcCommand(SqlCmd, MyConnection)
+        MyCommand.Parameters.AddWithValue("?", kod)
+        Dr = MyCommand.ExecuteReader(CommandBehavior.CloseConnection)
+        SqlQueryDR = 1
+        If Dr.HasRows = False Then
+
+        Else
+            Do While Dr.Read()
+                hittad = Dr("AktuellVersion")
+                SqlQueryDR = SqlQueryDR + 1
+            Loop
+
+        End If
+        MyConnection.Close()
+        Return hittad
+
+    End Function
+    Public shared Sub lasmenyversion()
+        Try
+            ' Open the file to read from.
+            Dim sr As New System.IO.StreamReader(sokvag & "MenyInfo.cfg")
+            Dim s As String
+            Do
+                s = sr.ReadLine()
+                Dim test As String = parserad(s)
+
+            Loop Until s Is Nothing
+            sr.Close()
+        Catch e As Exception
+
+            ' Let the user know what went wrong.
+            Console.WriteLine("The file could not be read:")
+            Console.WriteLine(e.Message)
+        End Try
+
+    End Sub
+    Public Sub uppdateramenyprogram()
+        On Error GoTo UpdateError
+        Dim ftpfullpath As String
+        Dim ftplokalpath As String
+        ' Set message.
+        Dim msg As String = "Vill du verkligen uppdatera DradariaMeny programet ?"
+        Dim msg2 As String = "OBS:Se till att inte programet körs!!"
+        Dim msgboxstyl As MessageBoxButtons = MessageBoxButtons.OKCancel
+        ftpfullpath = "ftp://ftp.updates.example/downloads/DradariaMeny.exe"
+        ftplokalpath = sokvag & "\DradariaMeny.exe"
+        Dim request As FtpWebRequest = CType(WebRequest.Create(ftpfullpath), FtpWebRequest)
+        Console.WriteLine("Downloading: " & ftpfullpath)
+        request.Credentials = New NetworkCredential("ftpuser", "<ftp-password>")
+        request.KeepAlive = False
+        request.UseBinary = True
+        request.Method = WebRequestMethods.Ftp.DownloadFile
+        Using response2 As FtpWebResponse = CType(request.GetResponse(), FtpWebResponse)
+            Using responseStream As Stream = response2.GetResponseStream()
+                Using fs As New FileStream(ftplokalpath, FileMode.Create)
+                    Dim buffer As Byte() = New Byte(2047) {}
+                    Dim read As Integer = 0
+                    Do
+                        read = responseStream.Read(buffer, 0, buffer.Length)
+                        fs.Write(buffer, 0, read)
+                        Console.Write(".")
+                    Loop While read <> 0
+                    responseStream.Close()
+                    fs.Flush()
+                    fs.Close()
+                End Using
+                responseStream.Close()
+            End Using
+        End Using
+        MessageBox.Show("Meny uppdateringen utfört!")
+        Exit Sub
+UpdateError:
+        MessageBox.Show("Var god och stäng 'DradariaDotNet startmeny' fönstret, för att möjliggör programuppdatering!")
+
+        Me.Close()
+    End Sub
+    Public Sub hamptamessage()
+        Dim Meddelande As String = ""
+        Dim Dateftom As String = ""
+        Dim Datetom As String = ""
+        Dim tididag As String
+        Dim Om As Integer
+
+
+        Dim mydatabase As String
+        Dim mypassword As String
+        Dim myconnectionstring As String
+        Dim MyConnection As Odbc.OdbcConnection
+        Dim Dr As Data.Odbc.OdbcDataReader
+        Dim MyCommand As Data.Odbc.OdbcCommand
+        Dim SqlCmd As String
+
+
+        mydatabase = MDlib.odbcsourcer
+        mypassword = MDlib.odbclosen
+
+
+        myconnectionstring = "DSN=" & mydatabase & "; Database=SiteInfo" & ";Uid=v2000" _
+            & ";Pwd=" & mypassword
+        MyConnection = New Data.Odbc.OdbcConnection(myconnectionstring)
+
+        MyConnection.Open()
+
+        SqlCmd = "SELECT * FROM MessagesDradaria"
+        SqlCmd = SqlCmd & " WHERE "
+
+        SqlCmd = SqlCmd & " Mottagare = ?  "
+
+        Dim SqlQueryDR As Integer
+
+        MyCommand = New Data.Odbc.OdbcCommand(SqlCmd, MyConnection)
+        MyCommand.Parameters.AddWithValue("?", MDlib.KlientID)
+        Dr = MyCommand.ExecuteReader(CommandBehavior.CloseConnection)
+        SqlQueryDR = 1
+        If Dr.HasRows = False Then
+
+            Exit Sub
+
+        Else
+            Do While Dr.Read()
+                Meddelande = CType(Dr("Meddelande"), String)
+                Dateftom = CType(Dr("DateFrom"), String)
+                Datetom = CType(Dr("DateTom"), String)
+            Loop
+
+        End If
+        MyConnection.Close()
+        tididag = Format(Now, "yyyy-MM-dd")
+
+        Dim titel As String = "System meddelande till " & Firmanamn & "- Visas tom " & Datetom
+        Dim buttons As MessageBoxButtons = MessageBoxButtons.OK
+        Dim icon As MessageBoxIcon = MessageBoxIcon.Information
+
+        If tididag >= Dateftom And tididag <= Datetom Then
+            Om = MessageBox.Show(Meddelande, titel, buttons, icon)
+            Return
+
+        End If
+
+    End Sub
+    Public Sub uppdateramenytext()
+        Dim ftpfullpath As String
+        Dim ftplokalpath As String
+        ' Set message.
+        Dim msg As String = "Vill du verkligen uppdatera DradariaMeny programet ?"
+        Dim msg2 As String = "OBS:Se till att inte programet körs!!"
+        Dim MsgboxResult As DialogResult
+        Dim msgboxstyl As MessageBoxButtons = MessageBoxButtons.OKCancel
+
+        ftpfullpath = "ftp://ftp.updates.example/downloads/MENULS.txt"
+        ftplokalpath = MDlib.sokvag & "\MENU.txt"
+        Dim request As FtpWebRequest = CType(WebRequest.Create(ftpfullpath), FtpWebRequest)
+        Console.WriteLine("Downloading: " & ftpfullpath)
+        request.Credentials = New NetworkCredential("ftpuser", "<ftp-password>")
+        request.KeepAlive = False
+        request.UseBinary = True
+        request.Method = WebRequestMethods.Ftp.DownloadFile
+
+        Using response2 As FtpWebResponse = CType(request.GetResponse(), FtpWebResponse)
+            Using responseStream As Stream = response2.GetResponseStream()
+                Using fs As New FileStream(ftplokalpath, FileMode.Create)
+                    Dim buffer As Byte() = New Byte(2047) {}
+                    Dim read As Integer = 0
+                    Do
+                        read = responseStream.Read(buffer, 0, buffer.Length)
+                        fs.Write(buffer, 0, read)
+                        Console.Write(".")
+
+                    Loop While read <> 0
+                    responseStream.Close()
+                    fs.Flush()
+                    fs.Close()
+                End Using
+                responseStream.Close()
+            End Using
+        End Using
+
+    End Sub
+
+    Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
+
+    End Sub
+End Class
