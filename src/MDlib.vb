@@ -221,7 +221,7 @@ Module MDlib
         ' Any line whose first character is L lands here. The value is taken from position 7,
         ' after a five-character key and one separator.
         If Left(rad, 1) = "L" Then
-            losen = BLANKBORT(Mid(rad, Len("Lösen") + 2, 20))
+            odbclosen = BLANKBORT(Mid(rad, Len("Lösen") + 2, 20))
         End If
         If Left(rad, Len("Tid")) = "Tid" Then
             tid = BLANKBORT(Mid(rad, Len("Tid") + 2, 20))
@@ -350,6 +350,40 @@ Module MDlib
             ' The column read is bkonto.
             kbkonto = nullhantering(myReader("bkonto"), "S")
             kgruppering = nullhantering(myReader("kgruppering"), "S")
+        End If
+        myConn.Close()
+
+        Return "Yes"
+
+    End Function
+    ''' <summary>
+    ''' Loads the client's company details into Firmanamn, Postadress1-3 and telefon. A client
+    ''' without a row gets empty details.
+    ''' </summary>
+    Function hamptagrundinfo()
+
+        Dim myConn As ODBC.ODBCConnection
+        Dim dbconn As String = "DSN=" & odbcsourcer & "; Database=" & databasnamn & ";Uid=v2000;Pwd=" & odbclosen
+
+        myConn = New ODBC.ODBCConnection(dbconn)
+        myConn.Open()
+
+        Dim myCommand As New ODBC.ODBCCommand("SELECT * FROM grundinfo WHERE clientid = ?", myConn)
+        myCommand.Parameters.AddWithValue("@clientid", If(KlientID, ""))
+        Dim myReader As ODBC.ODBCDataReader
+        myReader = myCommand.ExecuteReader(System.Data.CommandBehavior.CloseConnection)
+
+        Firmanamn = ""
+        Postadress1 = ""
+        Postadress2 = ""
+        Postadress3 = ""
+        telefon = ""
+        If myReader.Read() Then
+            Firmanamn = nullhantering(myReader("firmanamn"), "S")
+            Postadress1 = nullhantering(myReader("postadress1"), "S")
+            Postadress2 = nullhantering(myReader("postadress2"), "S")
+            Postadress3 = nullhantering(myReader("postadress3"), "S")
+            telefon = nullhantering(myReader("telefon"), "S")
         End If
         myConn.Close()
 

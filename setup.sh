@@ -1,0 +1,23 @@
+#!/usr/bin/env bash
+# Installs and starts what the program needs on Debian, as root: Mono, unixODBC with MariaDB's ODBC
+# driver, the MariaDB server with the schema, Xvfb, CUPS with a PDF printer as the default printer,
+# and the FTP stand-in for the update server (stubs/). Safe to run again.
+set -euo pipefail
+cd "$(dirname "$0")"
+
+apt-get update
+DEBIAN_FRONTEND=noninteractive apt-get install -y mono-complete unixodbc odbc-mariadb mariadb-server \
+    xvfb cups printer-driver-cups-pdf python3-pyftpdlib
+
+mysqladmin ping >/dev/null 2>&1 || service mariadb start
+mysql < schema.sql
+
+pgrep -x cupsd >/dev/null || cupsd
+lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
+lpadmin -d PDF
+
+# The update server: its host name points at this machine, and pyftpdlib serves stubs/ftp.
+grep -q ' ftp.updates.example$' /etc/hosts || echo '127.0.0.1 ftp.updates.example' >> /etc/hosts
+dotnet build stubs/DradariaMeny/DradariaMeny.vbproj
+pgrep -f 'pyftpdlib -p 21' >/dev/null || nohup /usr/bin/python3 -m pyftpdlib -p 21 -d stubs/ftp \
+    -u ftpuser -P '<ftp-password>' >/tmp/ftpserver.log 2>&1 &

@@ -1,0 +1,2 @@
+Public Class Anställningsreg
+End Class

@@ -1,0 +1,2 @@
+Public Class RapporterF
+End Class

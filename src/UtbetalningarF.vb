@@ -1,0 +1,2 @@
+Public Class UtbetalningarF
+End Class
