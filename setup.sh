@@ -7,7 +7,7 @@ cd "$(dirname "$0")"
 
 apt-get update
 DEBIAN_FRONTEND=noninteractive apt-get install -y mono-complete unixodbc odbc-mariadb mariadb-server \
-    xvfb cups printer-driver-cups-pdf python3-pyftpdlib
+    xvfb cups printer-driver-cups-pdf python3-pyftpdlib poppler-utils
 
 mysqladmin ping >/dev/null 2>&1 || service mariadb start
 mysql < schema.sql

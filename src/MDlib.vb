@@ -80,6 +80,7 @@ Module MDlib
     Public checkmeny As String, menuversion As String
     Public kkodid As String, kkodnamn As String, kenhet As String, kantal As Decimal, kapris As Decimal, kskattetyp As String, ksemestertyp As String, kbetalningstyp As String, kgruppering As String, kbkonto As String, fran As String, skattear As String
     Public semesterarstart As String, odbclosen As String
+    Public utbetdatum As String
     Public personligid As String = ""
     ''' <summary>
     ''' Shared drawing objects created once and used for all printing. Disposing one would break
