@@ -1,13 +1,14 @@
 #!/usr/bin/env bash
 # Installs and starts what the program needs on Debian, as root: Mono, unixODBC with MariaDB's ODBC
-# driver, the MariaDB server with the schema, Xvfb, CUPS with a PDF printer as the default printer,
-# and the FTP stand-in for the update server (stubs/). Safe to run again.
+# driver, the MariaDB server with the schema, Xvfb with the window manager openbox, CUPS with a PDF
+# printer as the default printer, and the FTP stand-in for the update server (stubs/). Safe to run
+# again.
 set -euo pipefail
 cd "$(dirname "$0")"
 
 apt-get update
 DEBIAN_FRONTEND=noninteractive apt-get install -y mono-complete unixodbc odbc-mariadb mariadb-server \
-    xvfb cups printer-driver-cups-pdf python3-pyftpdlib poppler-utils
+    xvfb cups printer-driver-cups-pdf python3-pyftpdlib poppler-utils openbox
 
 mysqladmin ping >/dev/null 2>&1 || service mariadb start
 mysql < schema.sql

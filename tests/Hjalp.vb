@@ -107,3 +107,27 @@ Module Hjalp
         GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ruta, {New KeyEventArgs(Keys.Enter)})
     End Sub
 End Module
+
+Module Utskrifter
+    ''' <summary>Runs what prints, waits for the PDF printer's new file and returns its text.</summary>
+    Function Utskrift(skriv As Action) As String
+        Dim mapp = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        IO.Directory.CreateDirectory(mapp)
+        Dim fore = IO.Directory.GetFiles(mapp, "*.pdf")
+        skriv()
+        For i = 1 To 300
+            Vanta(100)
+            Dim nya = IO.Directory.GetFiles(mapp, "*.pdf").Except(fore).ToList()
+            If nya.Count > 0 Then
+                Dim storlek As Long = -1
+                Do While storlek <> New IO.FileInfo(nya(0)).Length
+                    storlek = New IO.FileInfo(nya(0)).Length
+                    Vanta(1000)
+                Loop
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & nya(0) & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8})
+                Return p.StandardOutput.ReadToEnd()
+            End If
+        Next
+        Return Nothing
+    End Function
+End Module
