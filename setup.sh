@@ -14,11 +14,12 @@ mysqladmin ping >/dev/null 2>&1 || service mariadb start
 mysql < schema.sql
 
 pgrep -x cupsd >/dev/null || cupsd
+for i in $(seq 30); do lpstat -r >/dev/null 2>&1 && break; sleep 1; done
 lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
 lpadmin -d PDF
 
 # The update server: its host name points at this machine, and pyftpdlib serves stubs/ftp.
 grep -q ' ftp.updates.example$' /etc/hosts || echo '127.0.0.1 ftp.updates.example' >> /etc/hosts
 dotnet build stubs/DradariaMeny/DradariaMeny.vbproj
-pgrep -f 'pyftpdlib -p 21' >/dev/null || nohup /usr/bin/python3 -m pyftpdlib -p 21 -d stubs/ftp \
+pgrep -f 'pyftpdlib -p 21' >/dev/null || nohup /usr/bin/python3 -m pyftpdlib -p 21 -d "$PWD/stubs/ftp" \
     -u ftpuser -P '<ftp-password>' >/tmp/ftpserver.log 2>&1 &
