@@ -1,6 +1,6 @@
 #!/usr/bin/env bash
 # Installs and starts what the program needs on Debian, as root: Mono, unixODBC with MariaDB's ODBC
-# driver, the MariaDB server with the schema, Xvfb with the window manager openbox, CUPS with a PDF
+# driver, the MariaDB server with the schema, Xvfb on :99 with the window manager openbox, CUPS with a PDF
 # printer as the default printer, and the FTP stand-in for the update server (stubs/). Safe to run
 # again.
 set -euo pipefail
@@ -23,3 +23,9 @@ grep -q ' ftp.updates.example$' /etc/hosts || echo '127.0.0.1 ftp.updates.exampl
 dotnet build stubs/DradariaMeny/DradariaMeny.vbproj
 pgrep -f 'pyftpdlib -p 21' >/dev/null || nohup /usr/bin/python3 -m pyftpdlib -p 21 -d "$PWD/stubs/ftp" \
     -u ftpuser -P '<ftp-password>' >/tmp/ftpserver.log 2>&1 &
+
+# The display :99, with openbox on it; both stay running.
+pgrep -x Xvfb >/dev/null || (nohup Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 &)
+sleep 2
+pgrep -x openbox >/dev/null || (DISPLAY=:99 nohup openbox >/dev/null 2>&1 &)
+sleep 1
