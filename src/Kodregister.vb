@@ -21,82 +21,89 @@ Public Class Kodregister
         cnn = New OdbcConnection(konstr)
         cnn.Open()
 
-        ' lagra värdena
+        ' The delete and the insert are one transaction: when the insert fails, closing the
+        ' connection rolls the delete back and the old row stays.
+        Dim trans As OdbcTransaction = cnn.BeginTransaction()
+        Try
+            ' lagra värdena
 
-        SQL = "DELETE FROM lonkodreg "
-        SQL = SQL & " Where kkodid = ? "
-        SQL = SQL & " And ClientID = ? "
+            SQL = "DELETE FROM lonkodreg "
+            SQL = SQL & " Where kkodid = ? "
+            SQL = SQL & " And ClientID = ? "
 
-        Dim command As OdbcCommand
-        command = New OdbcCommand(SQL, cnn)
-        ' A field that is Nothing is sent as an empty string, so these text columns get "" rather
-        ' than a null.
-        command.Parameters.AddWithValue("@kkodid", If(kkodid, ""))
-        command.Parameters.AddWithValue("@ClientID", If(KlientID, ""))
-        command.ExecuteNonQuery()
+            Dim command As OdbcCommand
+            command = New OdbcCommand(SQL, cnn, trans)
+            ' A field that is Nothing is sent as an empty string, so these text columns get "" rather
+            ' than a null.
+            command.Parameters.AddWithValue("@kkodid", If(kkodid, ""))
+            command.Parameters.AddWithValue("@ClientID", If(KlientID, ""))
+            command.ExecuteNonQuery()
 
-        SQLx = ""
-        Kod = ""
+            SQLx = ""
+            Kod = ""
 
-        SQL = "INSERT INTO lonkodreg "
-        ' ODBC binds "?" markers by position and ignores the parameter names. Each AddWithValue
-        ' below must stay in the same order as its column in SQLx.
-        command = New OdbcCommand()
-        command.Connection = cnn
+            SQL = "INSERT INTO lonkodreg "
+            ' ODBC binds "?" markers by position and ignores the parameter names. Each AddWithValue
+            ' below must stay in the same order as its column in SQLx.
+            command = New OdbcCommand()
+            command.Connection = cnn
+            command.Transaction = trans
 
-        SQLx = SQLx & "clientid,"
-        Kod = Kod & "?,"
-        command.Parameters.AddWithValue("@clientid", If(KlientID, ""))
+            SQLx = SQLx & "clientid,"
+            Kod = Kod & "?,"
+            command.Parameters.AddWithValue("@clientid", If(KlientID, ""))
 
-        SQLx = SQLx & "kkodid,"
-        Kod = Kod & "?,"
-        command.Parameters.AddWithValue("@kkodid", If(kkodid, ""))
+            SQLx = SQLx & "kkodid,"
+            Kod = Kod & "?,"
+            command.Parameters.AddWithValue("@kkodid", If(kkodid, ""))
 
-        SQLx = SQLx & "kkodnamn,"
-        Kod = Kod & "?,"
-        command.Parameters.AddWithValue("@kkodnamn", If(kkodnamn, ""))
+            SQLx = SQLx & "kkodnamn,"
+            Kod = Kod & "?,"
+            command.Parameters.AddWithValue("@kkodnamn", If(kkodnamn, ""))
 
-        SQLx = SQLx & "kenhet,"
-        Kod = Kod & "?,"
-        command.Parameters.AddWithValue("@kenhet", If(kenhet, ""))
+            SQLx = SQLx & "kenhet,"
+            Kod = Kod & "?,"
+            command.Parameters.AddWithValue("@kenhet", If(kenhet, ""))
 
-        SQLx = SQLx & "kantal,"
-        Kod = Kod & "?,"
-        command.Parameters.AddWithValue("@kantal", kantal)
+            SQLx = SQLx & "kantal,"
+            Kod = Kod & "?,"
+            command.Parameters.AddWithValue("@kantal", kantal)
 
-        SQLx = SQLx & "kapris,"
-        Kod = Kod & "?,"
-        command.Parameters.AddWithValue("@kapris", kapris)
+            SQLx = SQLx & "kapris,"
+            Kod = Kod & "?,"
+            command.Parameters.AddWithValue("@kapris", kapris)
 
-        SQLx = SQLx & "kskattetyp,"
-        Kod = Kod & "?,"
-        command.Parameters.AddWithValue("@kskattetyp", If(kskattetyp, ""))
+            SQLx = SQLx & "kskattetyp,"
+            Kod = Kod & "?,"
+            command.Parameters.AddWithValue("@kskattetyp", If(kskattetyp, ""))
 
-        SQLx = SQLx & "ksemestertyp,"
-        Kod = Kod & "?,"
-        command.Parameters.AddWithValue("@ksemestertyp", If(ksemestertyp, ""))
+            SQLx = SQLx & "ksemestertyp,"
+            Kod = Kod & "?,"
+            command.Parameters.AddWithValue("@ksemestertyp", If(ksemestertyp, ""))
 
-        SQLx = SQLx & "kbetalningstyp,"
-        Kod = Kod & "?,"
-        command.Parameters.AddWithValue("@kbetalningstyp", If(kbetalningstyp, ""))
+            SQLx = SQLx & "kbetalningstyp,"
+            Kod = Kod & "?,"
+            command.Parameters.AddWithValue("@kbetalningstyp", If(kbetalningstyp, ""))
 
-        SQLx = SQLx & "bkonto,"
-        Kod = Kod & "?,"
-        command.Parameters.AddWithValue("@bkonto", If(kbkonto, ""))
+            SQLx = SQLx & "bkonto,"
+            Kod = Kod & "?,"
+            command.Parameters.AddWithValue("@bkonto", If(kbkonto, ""))
 
-        ' The last column and marker have no trailing comma, which closes both lists.
-        SQLx = SQLx & "kgruppering"
-        Kod = Kod & "? "
-        command.Parameters.AddWithValue("@kgruppering", If(kgruppering, ""))
+            ' The last column and marker have no trailing comma, which closes both lists.
+            SQLx = SQLx & "kgruppering"
+            Kod = Kod & "? "
+            command.Parameters.AddWithValue("@kgruppering", If(kgruppering, ""))
 
-        ' This gives "INSERT INTO lonkodreg (clientid,kkodid,...,kgruppering) VALUES (?,?,...,?
-        ' );", with eleven columns and eleven markers.
-        SQL = SQL & "(" & SQLx & ") VALUES (" & Kod & ");"
+            ' This gives "INSERT INTO lonkodreg (clientid,kkodid,...,kgruppering) VALUES (?,?,...,?
+            ' );", with eleven columns and eleven markers.
+            SQL = SQL & "(" & SQLx & ") VALUES (" & Kod & ");"
 
-        command.CommandText = SQL
-        command.ExecuteNonQuery()
-
-        cnn.Close()
+            command.CommandText = SQL
+            command.ExecuteNonQuery()
+            trans.Commit()
+        Finally
+            cnn.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -243,11 +250,12 @@ Public Class Kodregister
     End Sub
 
     Private Sub Spara_Click(sender As Object, e As EventArgs) Handles Spara.Click
-        On Error Resume Next
+        On Error GoTo SparaFel
 
         sparakod()
-
-
+        Exit Sub
+SparaFel:
+        MessageBox.Show("Koden kunde inte sparas!" & vbCrLf & Err.Description)
     End Sub
 
     Private Sub KsemestertypTB_Click(sender As Object, e As EventArgs)
@@ -281,7 +289,8 @@ Public Class Kodregister
 
 
     ''' <summary>
-    ''' HasMorePages stays False, so the whole register is drawn as one page.
+    ''' Draws the header and the rows that fit above the bottom margin. The rows left over go on the
+    ''' next page, which skips the utskriftsrad rows already printed.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         On Error Resume Next
@@ -291,6 +300,13 @@ Public Class Kodregister
         Dim SQL As String
         Dim fromrad As Integer
         Dim decrad As Integer
+        ' The rows are read into these locals, so the shared code fields keep the code that the form
+        ' shows for Spara and Radera.
+        Dim kkodid, kkodnamn, kenhet, kskattetyp, ksemestertyp, kbetalningstyp, kgruppering As String, kantal, kapris As Decimal
+        Dim radnr As Integer = 0
+        ' Mono draws a printed page in points rather than hundredths of an inch.
+        Dim sidslut As Single = e.MarginBounds.Bottom
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then sidslut = sidslut * 72 / 100
 
         konstr = "DSN=" & odbcsourcer & "; Database=" & databasnamn & ";Uid=v2000;Pwd=" & odbclosen
         cnn = New OdbcConnection(konstr)
@@ -340,8 +356,8 @@ Public Class Kodregister
             MessageBox.Show("Posten finns inte!")
         Else
             While (dr.Read())
-                ' These assignments overwrite the shared code fields. After printing they hold the
-                ' last row's values, not what the form shows.
+                radnr = radnr + 1
+                If radnr <= utskriftsrad Then Continue While
                 kkodid = nullhantering(dr("kkodid"), "S")
                 kkodnamn = nullhantering(dr("kkodnamn"), "S")
                 kenhet = nullhantering(dr("kenhet"), "S")
@@ -354,6 +370,11 @@ Public Class Kodregister
 
 
                 decrad = decrad + 20
+                If decrad + 20 > sidslut Then
+                    utskriftsrad = radnr - 1
+                    e.HasMorePages = True
+                    Exit While
+                End If
                 e.Graphics.DrawString(kkodid, SmallFontR, BlackFont, 40, decrad)
                 e.Graphics.DrawString(kkodnamn, SmallFontR, BlackFont, 100, decrad)
                 ' "#####" prints no digit for zero: 0 gives "", and 12.4 gives "12".
@@ -364,6 +385,7 @@ Public Class Kodregister
 
             End While
         End If
+        If Not e.HasMorePages Then utskriftsrad = 0
 
         cnn.Close()
 

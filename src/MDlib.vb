@@ -81,6 +81,8 @@ Module MDlib
     Public kkodid As String, kkodnamn As String, kenhet As String, kantal As Decimal, kapris As Decimal, kskattetyp As String, ksemestertyp As String, kbetalningstyp As String, kgruppering As String, kbkonto As String, fran As String, skattear As String
     Public semesterarstart As String, odbclosen As String
     Public utbetdatum As String
+    Public ftpanvandare As String, ftplosen As String
+    Public utskriftsrad As Integer
     Public personligid As String = ""
     ''' <summary>
     ''' Shared drawing objects created once and used for all printing. Disposing one would break
@@ -229,6 +231,13 @@ Module MDlib
         End If
         If Left(rad, Len("Spar")) = "Spar" Then
             spar = BLANKBORT(Mid(rad, Len("Spar") + 2, 5))
+        End If
+        ' The update server's login.
+        If Left(rad, Len("FTPUser")) = "FTPUser" Then
+            ftpanvandare = BLANKBORT(Mid(rad, Len("FTPUser") + 2, 50))
+        End If
+        If Left(rad, Len("FTPLösen")) = "FTPLösen" Then
+            ftplosen = BLANKBORT(Mid(rad, Len("FTPLösen") + 2, 50))
         End If
 
         Return "1"
@@ -493,100 +502,109 @@ avsluta:
     ''' <summary>
     ''' Hands out the current value of a number series and stores the next one. The series is locked
     ''' for the read, delete and insert, and unlocked afterwards. Example: next1 "1000" with typ
-    ''' "Next" returns "1000" and stores " 1001".
+    ''' "Next" returns "1000" and stores " 1001". A series that is locked past the wait, or missing,
+    ''' gives a message and "".
     ''' </summary>
     Function getnummer(ByVal typ As String, ByVal nummerserie As String)
         Dim Läst As String
-        LockNumber(nummerserie)
-
-        Dim myConn As ODBC.ODBCConnection
-        Dim sSQL As String
-        Dim dbconn As String = "DSN=" & odbcsourcer & "; Database=" & databasnamn & ";Uid=v2000;Pwd=" & odbclosen
-
-        myConn = New ODBC.ODBCConnection(dbconn)
-        myConn.Open()
-
-        sSQL = "SELECT * FROM nummerserier "
-        sSQL &= "Where serienamn = ?"
-        sSQL &= " And clientid = ? "
-
-        Dim myCommand As New ODBC.ODBCCommand(sSQL, myConn)
-        myCommand.Parameters.AddWithValue("@serienamn", If(nummerserie, ""))
-        myCommand.Parameters.AddWithValue("@clientid", If(KlientID, ""))
-        Dim myReader As ODBC.ODBCDataReader
-        myReader = myCommand.ExecuteReader(System.Data.CommandBehavior.CloseConnection)
-        ' With no row, nummer keeps whatever it held before this call, and that value is still
-        ' written back as a new row below.
-        If myReader.HasRows = False Then
-            ' Built and display the message box.
-            MessageBox.Show("Posten finns inte!")
-        Else
-            myReader.Read()
-            nummer = nullhantering(myReader("next1"), "S")
+        ' Another station still held the series after five seconds: no number is handed out.
+        If LockNumber(nummerserie) <> "OK" Then
+            MessageBox.Show("Nummerserien är låst!")
+            Return ""
         End If
-        myConn.Close()
+        Try
+            Dim myConn As ODBC.ODBCConnection
+            Dim sSQL As String
+            Dim dbconn As String = "DSN=" & odbcsourcer & "; Database=" & databasnamn & ";Uid=v2000;Pwd=" & odbclosen
 
-        Läst = nummer
-        If typ = "Next" Then
-            ' Str puts a leading space before a non-negative number, so the stored value reads "
-            ' 1001". Val skips that space on the next read. Any typ other than Next or Backa
-            ' stores the value back unchanged.
-            Läst = Str(Val(nummer) + 1)
-        ElseIf typ = "Backa" Then
-            Läst = Str(Val(nummer) - 1)
-        End If
+            myConn = New ODBC.ODBCConnection(dbconn)
+            myConn.Open()
+
+            sSQL = "SELECT * FROM nummerserier "
+            sSQL &= "Where serienamn = ?"
+            sSQL &= " And clientid = ? "
+
+            Dim myCommand As New ODBC.ODBCCommand(sSQL, myConn)
+            myCommand.Parameters.AddWithValue("@serienamn", If(nummerserie, ""))
+            myCommand.Parameters.AddWithValue("@clientid", If(KlientID, ""))
+            Dim myReader As ODBC.ODBCDataReader
+            myReader = myCommand.ExecuteReader(System.Data.CommandBehavior.CloseConnection)
+            ' With no row, no number is handed out and nothing is written.
+            If myReader.HasRows = False Then
+                ' Built and display the message box.
+                MessageBox.Show("Posten finns inte!")
+                myConn.Close()
+                Return ""
+            Else
+                myReader.Read()
+                nummer = nullhantering(myReader("next1"), "S")
+            End If
+            myConn.Close()
+
+            Läst = nummer
+            If typ = "Next" Then
+                ' Str puts a leading space before a non-negative number, so the stored value reads "
+                ' 1001". Val skips that space on the next read. Any typ other than Next or Backa
+                ' stores the value back unchanged.
+                Läst = Str(Val(nummer) + 1)
+            ElseIf typ = "Backa" Then
+                Läst = Str(Val(nummer) - 1)
+            End If
 
 
-        Dim myConndel As New ODBC.ODBCConnection(dbconn)
-        myConndel.Open()
-        ' The row is replaced rather than updated. The insert lists only clientid, serienamn and
-        ' next1, so no other column of the old row is carried over.
-        sSQL = "DELETE FROM nummerserier "
-        sSQL &= " Where serienamn = ? "
-        sSQL &= " And ClientID = ? "
-        Dim myCommanddel As New ODBC.ODBCCommand(sSQL, myConndel)
-        myCommanddel.Parameters.AddWithValue("@serienamn", If(nummerserie, ""))
-        myCommanddel.Parameters.AddWithValue("@ClientID", If(KlientID, ""))
-        myCommanddel.ExecuteNonQuery()
+            Dim myConndel As New ODBC.ODBCConnection(dbconn)
+            myConndel.Open()
+            ' The row is replaced rather than updated. The insert lists only clientid, serienamn, next1
+            ' and the status Locked, which keeps the series locked until UnLockNumber.
+            sSQL = "DELETE FROM nummerserier "
+            sSQL &= " Where serienamn = ? "
+            sSQL &= " And ClientID = ? "
+            Dim myCommanddel As New ODBC.ODBCCommand(sSQL, myConndel)
+            myCommanddel.Parameters.AddWithValue("@serienamn", If(nummerserie, ""))
+            myCommanddel.Parameters.AddWithValue("@ClientID", If(KlientID, ""))
+            myCommanddel.ExecuteNonQuery()
 
-        Dim strFieldList As String
-        Dim strValueList As String ' All of the values that correspond to the field list.
+            Dim strFieldList As String
+            Dim strValueList As String ' All of the values that correspond to the field list.
 
-        ' Always build the field list and values list together
-        ' so that the fields and values are matched correctly!
-        sSQL = "INSERT INTO nummerserier "
+            ' Always build the field list and values list together
+            ' so that the fields and values are matched correctly!
+            sSQL = "INSERT INTO nummerserier "
 
-        strFieldList = ""
-        strValueList = ""
+            strFieldList = ""
+            strValueList = ""
 
-        strFieldList &= "clientid,"
-        strValueList &= "?,"
+            strFieldList &= "clientid,"
+            strValueList &= "?,"
 
-        strFieldList &= "serienamn,"
-        strValueList &= "?,"
+            strFieldList &= "serienamn,"
+            strValueList &= "?,"
 
-        strFieldList &= "next1"
-        strValueList &= "?"
+            strFieldList &= "next1,status"
+            strValueList &= "?,'Locked'"
 
-        sSQL &= "(" & strFieldList & ") VALUES (" & strValueList & ");"
+            sSQL &= "(" & strFieldList & ") VALUES (" & strValueList & ");"
 
-        Dim myCommandIns As New ODBC.ODBCCommand(sSQL, myConndel)
-        myCommandIns.Parameters.AddWithValue("@clientid", If(KlientID, ""))
-        myCommandIns.Parameters.AddWithValue("@serienamn", If(nummerserie, ""))
-        myCommandIns.Parameters.AddWithValue("@next1", If(Läst, ""))
-        myCommandIns.ExecuteNonQuery()
-        myConndel.Close()
+            Dim myCommandIns As New ODBC.ODBCCommand(sSQL, myConndel)
+            myCommandIns.Parameters.AddWithValue("@clientid", If(KlientID, ""))
+            myCommandIns.Parameters.AddWithValue("@serienamn", If(nummerserie, ""))
+            myCommandIns.Parameters.AddWithValue("@next1", If(Läst, ""))
+            myCommandIns.ExecuteNonQuery()
+            myConndel.Close()
 
-        ' The value read before the step is returned, so "Backa" returns the current number and
-        ' stores one lower.
-        getnummer = nummer
+            ' The value read before the step is returned, so "Backa" returns the current number and
+            ' stores one lower.
+            getnummer = nummer
 
-        UnLockNumber(nummerserie)
-
+        Finally
+            UnLockNumber(nummerserie)
+        End Try
     End Function
     ''' <summary>
-    ''' Checks up to five times, one second apart, whether the series is marked Locked. It then
-    ''' marks the series Locked even if it was still locked after the fifth check.
+    ''' Tries up to five times, one second apart, to mark this client's series Locked. Only a series
+    ''' not already locked is marked, in the same statement, so of two stations only one gets it.
+    ''' Returns "OK" when it holds the lock, or when the client has no such series, and "Locked" when
+    ''' another station still held it after the fifth try.
     ''' </summary>
     Function LockNumber(ByVal nummerSerie As String)
         Dim Status As String = ""
@@ -601,9 +619,32 @@ avsluta:
 
             myConn.Open()
 
+            Dim strFieldList As String
+            Dim strValueList As String ' All of the values that correspond to the field list.
+
+            ' Always build the field list and values list together
+            ' so that the fields and values are matched correctly!
+            sSQL = "Update nummerserier "
+
+            strFieldList = ""
+            strValueList = ""
+
+
+            ' The update matches this client's series only while it is not locked.
+            sSQL &= "SET Status = 'Locked' "
+            sSQL &= " Where serienamn = ?"
+            sSQL &= " And clientid = ? And (status Is Null Or status <> 'Locked') "
+            Dim myCommandIns As New ODBC.ODBCCommand(sSQL, myConn)
+            myCommandIns.Parameters.AddWithValue("@serienamn", If(nummerSerie, ""))
+            myCommandIns.Parameters.AddWithValue("@clientid", If(KlientID, ""))
+            If myCommandIns.ExecuteNonQuery() > 0 Then
+                myConn.Close()
+                Return "OK"
+            End If
+
+            ' Not marked: the series is locked, or the client has none.
             sSQL = "SELECT * FROM nummerserier "
             sSQL &= "Where serienamn = ?"
-            sSQL &= " and status = 'Locked' "
             sSQL &= " And clientid = ? "
 
             Dim myCommand As New ODBC.ODBCCommand(sSQL, myConn)
@@ -625,28 +666,7 @@ avsluta:
             wait(1)
         Next
 
-        myConn.Open()
-
-        Dim strFieldList As String
-        Dim strValueList As String ' All of the values that correspond to the field list.
-
-        ' Always build the field list and values list together
-        ' so that the fields and values are matched correctly!
-        sSQL = "Update nummerserier "
-
-        strFieldList = ""
-        strValueList = ""
-
-
-        ' The update matches on series name only, so it sets the status of that series under every
-        ' client ID.
-        sSQL &= "SET Status = 'Locked' "
-        sSQL &= " Where serienamn = ?"
-        Dim myCommandIns As New ODBC.ODBCCommand(sSQL, myConn)
-        myCommandIns.Parameters.AddWithValue("@serienamn", If(nummerSerie, ""))
-        myCommandIns.ExecuteNonQuery()
-        myConn.Close()
-
+        If i > 5 Then Return "Locked"
         Return "OK"
     End Function
     Function UnLockNumber(ByVal nummerSerie As String)
@@ -671,12 +691,13 @@ avsluta:
         strValueList = ""
 
 
-        ' Like the lock, this matches on series name only and so affects the series under every
-        ' client ID.
+        ' Like the lock, this matches this client's series only.
         sSQL &= "SET Status = 'Unlocked' "
         sSQL &= " Where serienamn = ?"
+        sSQL &= " And clientid = ? "
         Dim myCommandIns As New ODBC.ODBCCommand(sSQL, myConn)
         myCommandIns.Parameters.AddWithValue("@serienamn", If(nummerSerie, ""))
+        myCommandIns.Parameters.AddWithValue("@clientid", If(KlientID, ""))
         myCommandIns.ExecuteNonQuery()
         myConn.Close()
 
@@ -752,9 +773,10 @@ visaposten:
         semesterutrakning = "Yes"
 
         ' 12 percent of the vacation-based pay plus tot, spread over the earned days. Example:
-        ' 200000 with tot 0 and 25 days gives 24000 / 25 = 960. With zero earned days this Double
-        ' division gives infinity or NaN rather than an error.
-        intdagbelopp = ((sgrunden + tot) * 0.12) / intjdagar
+        ' 200000 with tot 0 and 25 days gives 24000 / 25 = 960. With zero earned days there is no
+        ' daily amount.
+        intdagbelopp = 0
+        If intjdagar > 0 Then intdagbelopp = ((sgrunden + tot) * 0.12) / intjdagar
     End Function
 
     ''' <summary>

@@ -75,7 +75,8 @@ L0:
     End Sub
     Public Function hamptaversion(ByVal kod As String)
         Dim Logindatavadmin As String = "DradariaODBC"
-        Dim pwddatavadmin As String = "<db-password>"
+        ' The password is the settings file's, as for every other connection.
+        Dim pwddatavadmin As String = odbclosen
         Dim hittad As Object = ""
 
         Dim mydatabase As String
@@ -124,14 +125,14 @@ L0:
     Public shared Sub lasmenyversion()
         Try
             ' Open the file to read from.
-            Dim sr As New System.IO.StreamReader(sokvag & "MenyInfo.cfg")
-            Dim s As String
-            Do
-                s = sr.ReadLine()
-                Dim test As String = parserad(s)
+            Using sr As New System.IO.StreamReader(sokvag & "MenyInfo.cfg")
+                Dim s As String
+                Do
+                    s = sr.ReadLine()
+                    Dim test As String = parserad(s)
 
-            Loop Until s Is Nothing
-            sr.Close()
+                Loop Until s Is Nothing
+            End Using
         Catch e As Exception
 
             ' Let the user know what went wrong.
@@ -152,7 +153,10 @@ L0:
         ftplokalpath = sokvag & "\DradariaMeny.exe"
         Dim request As FtpWebRequest = CType(WebRequest.Create(ftpfullpath), FtpWebRequest)
         Console.WriteLine("Downloading: " & ftpfullpath)
-        request.Credentials = New NetworkCredential("ftpuser", "<ftp-password>")
+        ' The login comes from the settings file, and goes over TLS to the server whose certificate
+        ' is checked.
+        request.Credentials = New NetworkCredential(ftpanvandare, ftplosen)
+        request.EnableSsl = True
         request.KeepAlive = False
         request.UseBinary = True
         request.Method = WebRequestMethods.Ftp.DownloadFile
@@ -219,7 +223,7 @@ UpdateError:
         Dr = MyCommand.ExecuteReader(CommandBehavior.CloseConnection)
         SqlQueryDR = 1
         If Dr.HasRows = False Then
-
+            MyConnection.Close()
             Exit Sub
 
         Else
@@ -257,7 +261,10 @@ UpdateError:
         ftplokalpath = MDlib.sokvag & "\MENU.txt"
         Dim request As FtpWebRequest = CType(WebRequest.Create(ftpfullpath), FtpWebRequest)
         Console.WriteLine("Downloading: " & ftpfullpath)
-        request.Credentials = New NetworkCredential("ftpuser", "<ftp-password>")
+        ' The login comes from the settings file, and goes over TLS to the server whose certificate
+        ' is checked.
+        request.Credentials = New NetworkCredential(ftpanvandare, ftplosen)
+        request.EnableSsl = True
         request.KeepAlive = False
         request.UseBinary = True
         request.Method = WebRequestMethods.Ftp.DownloadFile

@@ -69,11 +69,11 @@ Module Hjalp
         Loop
     End Sub
 
-    ''' <summary>Starts the program as its start form does, for this client ID in MenyInfo.cfg.</summary>
-    Sub Starta(klient As String)
+    ''' <summary>Starts the program as its start form does, for this client ID in MenyInfo.cfg and any lines added last.</summary>
+    Sub Starta(klient As String, Optional tillagg As String = "")
         Dim cfg = Programmapp & "MenyInfo.cfg"
         Dim orginal = IO.File.ReadAllText(cfg)
-        IO.File.WriteAllText(cfg, orginal.Replace("ClientID=01", "ClientID=" & klient))
+        IO.File.WriteAllText(cfg, orginal.Replace("ClientID=01", "ClientID=" & klient) & tillagg)
         Try
             Formular.Foretag.Show()
             Vanta()

@@ -78,7 +78,12 @@ Public Class KodregisterTests
                 reg.Spara.PerformClick()
                 reg.kkodnamnTB.Text = "Timlön ny"
                 reg.Spara.PerformClick()
+                Assert.Empty(Dialoger)
+                ' A name longer than its column fails the insert: the message says so and the saved row stays.
+                reg.kkodnamnTB.Text = New String("x"c, 61)
+                reg.Spara.PerformClick()
             End Sub)
+        Assert.StartsWith("|Koden kunde inte sparas!", Assert.Single(Dialoger))
         Dim rader = Sql("SELECT * FROM lonkodreg WHERE clientid = 'TEST' AND kkodid = '40'")
         Assert.Equal(1, rader.Rows.Count)
         Dim rad = rader.Rows(0)
@@ -144,6 +149,26 @@ Public Class KodregisterTests
                 text = Utskrift(Sub() reg.VäljskrivareToolStripMenuItem.PerformClick())
                 Assert.Contains("Lön", text)
                 Assert.Equal(2, Dialoger.Count)
+                ' After printing, Spara saves the code that the form shows.
+                reg.kkodnamnTB.Text = "Lön ny"
+                reg.Spara.PerformClick()
+            End Sub)
+        Assert.Equal("Lön ny", Sql("SELECT kkodnamn FROM lonkodreg WHERE clientid = 'TEST' AND kkodid = '10'").Rows(0)(0))
+        Assert.Equal("Avdrag", Sql("SELECT kkodnamn FROM lonkodreg WHERE clientid = 'TEST' AND kkodid = '30'").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Sub Utskrift_fortsatter_pa_nasta_sida_nar_koderna_inte_ryms()
+        For i = 101 To 160
+            Kod("TEST", i, "Kod " & i)
+        Next
+        Kor(Sub()
+                Dim text = Utskrift(Sub() Oppna().DirektUtskriftToolStripMenuItem.PerformClick())
+                Dim sidor = text.Split(vbFormFeed).Where(Function(sida) sida.Contains("KodID:")).ToList()
+                Assert.True(sidor.Count > 1)
+                Assert.Contains("Kod 101", sidor(0))
+                Assert.Contains("Avdrag", sidor.Last())
+                Assert.All(Enumerable.Range(101, 60), Sub(i) Assert.Single(sidor, Function(sida) sida.Contains("Kod " & i)))
             End Sub)
     End Sub
 End Class

@@ -21,18 +21,24 @@ Public Class MDlibTests
     End Sub
 
     <Fact>
-    Sub Getnummer_vantar_pa_last_serie_och_sager_till_nar_serien_saknas()
+    Sub Getnummer_ger_inget_nummer_ur_last_serie_och_sager_till_nar_serien_saknas()
         Rensa()
-        Sql("INSERT INTO nummerserier VALUES ('TEST', 'Faktura', '7', 'Locked')")
+        Sql("INSERT INTO nummerserier VALUES ('TEST', 'Faktura', '7', 'Unlocked')")
         Kor(Sub()
                 Starta("TEST")
+                ' Two stations at once: one gets the lock, the other not even after five seconds.
+                Dim svar As New Concurrent.ConcurrentBag(Of String)
+                Threading.Tasks.Parallel.Invoke(Sub() svar.Add(LockNumber("Faktura")), Sub() svar.Add(LockNumber("Faktura")))
+                Assert.Equal({"Locked", "OK"}, svar.OrderBy(Function(s) s))
                 Dim klocka = Stopwatch.StartNew()
-                Assert.Equal("7", getnummer("Next", "Faktura"))
+                Assert.Equal("", getnummer("Next", "Faktura"))
                 Assert.InRange(klocka.Elapsed.TotalSeconds, 4.5, 20)
-                Assert.Equal("Unlocked", Serie()("status"))
-                Assert.Empty(Dialoger)
-                getnummer("Next", "Saknas")
+                Assert.Equal({"|Nummerserien är låst!"}, Dialoger)
+                Assert.Equal({"7", "Locked"}, {Serie()("next1"), Serie()("status")})
+                Dialoger.Clear()
+                Assert.Equal("", getnummer("Next", "Saknas"))
                 Assert.Equal({"|Posten finns inte!"}, Dialoger)
+                Assert.Empty(Sql("SELECT * FROM nummerserier WHERE serienamn = 'Saknas'").Rows)
             End Sub)
     End Sub
 

@@ -15,10 +15,22 @@ Public Class StartmenyTests
             Assert.False(IO.File.Exists(meny))
             Assert.Empty(Dialoger)
 
+            ' The update server's user and password are the settings file's.
             Version("2")
+            Kor(Sub() Starta("TEST", "FTPLösen=fel" & vbLf))
+            Assert.False(IO.File.Exists(meny))
+            Assert.Contains("|Var god och stäng 'DradariaDotNet startmeny' fönstret, för att möjliggör programuppdatering!", Dialoger)
+
             Kor(Sub() Starta("TEST"))
             Assert.True(IO.File.Exists(meny))
             Assert.Contains("|Meny uppdateringen utfört!", Dialoger)
+
+            ' The site database's password is the settings file's too.
+            Kor(Sub()
+                    Starta("TEST")
+                    odbclosen = "fel"
+                    Assert.ThrowsAny(Of Exception)(Function() Formular.Startmeny.hamptaversion("DradariaMENY"))
+                End Sub)
         Finally
             Version("1")
         End Try
