@@ -8,7 +8,8 @@ cd "$(dirname "$0")"
 
 apt-get update
 DEBIAN_FRONTEND=noninteractive apt-get install -y mono-complete unixodbc odbc-mariadb mariadb-server \
-    xvfb cups printer-driver-cups-pdf python3-pyftpdlib python3-openssl openssl poppler-utils openbox
+    xvfb cups printer-driver-cups-pdf python3-pyftpdlib python3-openssl openssl ca-certificates \
+    poppler-utils openbox
 
 mysqladmin ping >/dev/null 2>&1 || service mariadb start
 mysql < schema.sql

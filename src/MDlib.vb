@@ -82,6 +82,7 @@ Module MDlib
     Public semesterarstart As String, odbclosen As String
     Public utbetdatum As String
     Public ftpanvandare As String, ftplosen As String
+    ' The rows of the code register that earlier pages of a printout hold.
     Public utskriftsrad As Integer
     Public personligid As String = ""
     ''' <summary>
