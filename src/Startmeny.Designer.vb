@@ -23,7 +23,7 @@ Partial Class Startmeny
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.Huvud = New System.Windows.Forms.Button()
-        Me.LoginK = New System.Windows.Forms.Button()
+        Me.AnställningsregK = New System.Windows.Forms.Button()
         Me.Ver = New System.Windows.Forms.GroupBox()
         Me.Gnamn = New System.Windows.Forms.Label()
         Me.KlientIdl = New System.Windows.Forms.Label()
@@ -31,9 +31,9 @@ Partial Class Startmeny
         Me.databas = New System.Windows.Forms.Label()
         Me.datum = New System.Windows.Forms.Label()
         Me.Versionl = New System.Windows.Forms.Label()
-        Me.Button1 = New System.Windows.Forms.Button()
-        Me.Button2 = New System.Windows.Forms.Button()
-        Me.Button3 = New System.Windows.Forms.Button()
+        Me.KodregisterK = New System.Windows.Forms.Button()
+        Me.UtbetalningarK = New System.Windows.Forms.Button()
+        Me.RapporterK = New System.Windows.Forms.Button()
         Me.AvslutaK = New System.Windows.Forms.Button()
         Me.TdTb = New System.Windows.Forms.TextBox()
         Me.Anstlabel = New System.Windows.Forms.Label()
@@ -54,17 +54,17 @@ Partial Class Startmeny
         Me.Huvud.Text = "Startmeny"
         Me.Huvud.UseVisualStyleBackColor = True
         '
-        'LoginK
+        'AnställningsregK
         '
-        Me.LoginK.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LoginK.ForeColor = System.Drawing.Color.Maroon
-        Me.LoginK.Location = New System.Drawing.Point(180, 180)
-        Me.LoginK.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
-        Me.LoginK.Name = "LoginK"
-        Me.LoginK.Size = New System.Drawing.Size(269, 47)
-        Me.LoginK.TabIndex = 12
-        Me.LoginK.Text = "Anställningsregister"
-        Me.LoginK.UseVisualStyleBackColor = True
+        Me.AnställningsregK.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AnställningsregK.ForeColor = System.Drawing.Color.Maroon
+        Me.AnställningsregK.Location = New System.Drawing.Point(180, 180)
+        Me.AnställningsregK.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.AnställningsregK.Name = "AnställningsregK"
+        Me.AnställningsregK.Size = New System.Drawing.Size(269, 47)
+        Me.AnställningsregK.TabIndex = 12
+        Me.AnställningsregK.Text = "Anställningsregister"
+        Me.AnställningsregK.UseVisualStyleBackColor = True
         '
         'Ver
         '
@@ -143,41 +143,41 @@ Partial Class Startmeny
         Me.Versionl.Size = New System.Drawing.Size(0, 17)
         Me.Versionl.TabIndex = 0
         '
-        'Button1
+        'KodregisterK
         '
-        Me.Button1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1.ForeColor = System.Drawing.Color.Maroon
-        Me.Button1.Location = New System.Drawing.Point(180, 260)
-        Me.Button1.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(269, 47)
-        Me.Button1.TabIndex = 14
-        Me.Button1.Text = "Kodregister"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.KodregisterK.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.KodregisterK.ForeColor = System.Drawing.Color.Maroon
+        Me.KodregisterK.Location = New System.Drawing.Point(180, 260)
+        Me.KodregisterK.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.KodregisterK.Name = "KodregisterK"
+        Me.KodregisterK.Size = New System.Drawing.Size(269, 47)
+        Me.KodregisterK.TabIndex = 14
+        Me.KodregisterK.Text = "Kodregister"
+        Me.KodregisterK.UseVisualStyleBackColor = True
         '
-        'Button2
+        'UtbetalningarK
         '
-        Me.Button2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button2.ForeColor = System.Drawing.Color.Maroon
-        Me.Button2.Location = New System.Drawing.Point(180, 341)
-        Me.Button2.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(269, 47)
-        Me.Button2.TabIndex = 15
-        Me.Button2.Text = "Utbetalningsregister"
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.UtbetalningarK.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.UtbetalningarK.ForeColor = System.Drawing.Color.Maroon
+        Me.UtbetalningarK.Location = New System.Drawing.Point(180, 341)
+        Me.UtbetalningarK.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.UtbetalningarK.Name = "UtbetalningarK"
+        Me.UtbetalningarK.Size = New System.Drawing.Size(269, 47)
+        Me.UtbetalningarK.TabIndex = 15
+        Me.UtbetalningarK.Text = "Utbetalningsregister"
+        Me.UtbetalningarK.UseVisualStyleBackColor = True
         '
-        'Button3
+        'RapporterK
         '
-        Me.Button3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button3.ForeColor = System.Drawing.Color.Maroon
-        Me.Button3.Location = New System.Drawing.Point(180, 426)
-        Me.Button3.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
-        Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(269, 47)
-        Me.Button3.TabIndex = 16
-        Me.Button3.Text = "Rapporter"
-        Me.Button3.UseVisualStyleBackColor = True
+        Me.RapporterK.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.RapporterK.ForeColor = System.Drawing.Color.Maroon
+        Me.RapporterK.Location = New System.Drawing.Point(180, 426)
+        Me.RapporterK.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.RapporterK.Name = "RapporterK"
+        Me.RapporterK.Size = New System.Drawing.Size(269, 47)
+        Me.RapporterK.TabIndex = 16
+        Me.RapporterK.Text = "Rapporter"
+        Me.RapporterK.UseVisualStyleBackColor = True
         '
         'AvslutaK
         '
@@ -229,11 +229,11 @@ Partial Class Startmeny
         Me.Controls.Add(Me.Anstlabel)
         Me.Controls.Add(Me.TdTb)
         Me.Controls.Add(Me.AvslutaK)
-        Me.Controls.Add(Me.Button3)
-        Me.Controls.Add(Me.Button2)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.RapporterK)
+        Me.Controls.Add(Me.UtbetalningarK)
+        Me.Controls.Add(Me.KodregisterK)
         Me.Controls.Add(Me.Ver)
-        Me.Controls.Add(Me.LoginK)
+        Me.Controls.Add(Me.AnställningsregK)
         Me.Controls.Add(Me.Huvud)
         Me.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
         Me.Name = "Startmeny"
@@ -247,13 +247,13 @@ Partial Class Startmeny
     End Sub
 
     Friend WithEvents Huvud As System.Windows.Forms.Button
-    Friend WithEvents LoginK As System.Windows.Forms.Button
+    Friend WithEvents AnställningsregK As System.Windows.Forms.Button
     Friend WithEvents Ver As System.Windows.Forms.GroupBox
     Friend WithEvents datum As System.Windows.Forms.Label
     Friend WithEvents Versionl As System.Windows.Forms.Label
-    Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents Button2 As System.Windows.Forms.Button
-    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents KodregisterK As System.Windows.Forms.Button
+    Friend WithEvents UtbetalningarK As System.Windows.Forms.Button
+    Friend WithEvents RapporterK As System.Windows.Forms.Button
     Friend WithEvents odbcsource As System.Windows.Forms.Label
     Friend WithEvents databas As System.Windows.Forms.Label
     Friend WithEvents KlientIdl As System.Windows.Forms.Label

@@ -41,19 +41,19 @@ Public Class Startmeny
         Me.Close()
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub KodregisterK_Click(sender As Object, e As EventArgs) Handles KodregisterK.Click
         Kodregister.Show()
     End Sub
 
-    Private Sub LoginK_Click(sender As Object, e As EventArgs) Handles LoginK.Click
+    Private Sub AnställningsregK_Click(sender As Object, e As EventArgs) Handles AnställningsregK.Click
         Anställningsreg.Show()
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+    Private Sub RapporterK_Click(sender As Object, e As EventArgs) Handles RapporterK.Click
         RapporterF.Show()
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+    Private Sub UtbetalningarK_Click(sender As Object, e As EventArgs) Handles UtbetalningarK.Click
         UtbetalningarF.Show()
     End Sub
 

@@ -9,7 +9,7 @@ Public Class AnstallningsregTests
 
     Private Shared Function Oppna() As Anställningsreg
         Starta("TEST")
-        Formular.Startmeny.LoginK.PerformClick()
+        Formular.Startmeny.AnställningsregK.PerformClick()
         Return Formular.Anställningsreg
     End Function
 

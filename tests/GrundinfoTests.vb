@@ -23,7 +23,7 @@ Public Class GrundinfoTests
                 Firmanamn = ""
                 Starta("TEST")
                 Assert.Equal("Testbolaget AB", Formular.Startmeny.Gnamn.Text)
-                Formular.Startmeny.Button1.PerformClick()
+                Formular.Startmeny.KodregisterK.PerformClick()
                 Dim text = Utskrift(Sub() Formular.Kodregister.DirektUtskriftToolStripMenuItem.PerformClick())
                 Assert.Contains("Testbolaget AB", text)
                 Assert.Contains("Storgatan 1", text)

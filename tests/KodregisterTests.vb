@@ -13,7 +13,7 @@ Public Class KodregisterTests
             Kod("TEST", "30", "Avdrag")
             Kod("ANNAN", "15", "Annan klients kod")
         End If
-        Formular.Startmeny.Button1.PerformClick()
+        Formular.Startmeny.KodregisterK.PerformClick()
         Return Formular.Kodregister
     End Function
 

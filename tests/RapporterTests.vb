@@ -13,7 +13,7 @@ Public Class RapporterTests
 
     Private Shared Function Oppna() As RapporterF
         Starta("TEST")
-        Formular.Startmeny.Button3.PerformClick()
+        Formular.Startmeny.RapporterK.PerformClick()
         Dim rap = Formular.RapporterF
         Assert.Equal(Format(Now, "yyyy"), rap.SkattearTB.Text)
         KlickaEnter(rap.AnstnrTB, "1")
@@ -58,7 +58,7 @@ Public Class RapporterTests
     Sub Okand_anstalld_sager_till()
         Kor(Sub()
                 Starta("TEST")
-                Formular.Startmeny.Button3.PerformClick()
+                Formular.Startmeny.RapporterK.PerformClick()
                 KlickaEnter(Formular.RapporterF.AnstnrTB, "9")
                 Assert.Equal({"Upplysning|Posten finns inte"}, Dialoger)
             End Sub)

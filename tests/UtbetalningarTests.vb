@@ -8,7 +8,7 @@ Public Class UtbetalningarTests
 
     Private Shared Function Oppna() As UtbetalningarF
         Starta("TEST")
-        Formular.Startmeny.Button2.PerformClick()
+        Formular.Startmeny.UtbetalningarK.PerformClick()
         Return Formular.UtbetalningarF
     End Function
 
