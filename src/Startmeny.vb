@@ -14,7 +14,7 @@ Public Class Startmeny
         odbcsource.Text = "ODBCsource:" & MDlib.odbcsourcer
         databas.Text = "Databasnamn:" & MDlib.databasnamn
         Gnamn.Text = Firmanamn
-        TdTb.text = MDlib.today
+        TdTb.Text = MDlib.today
         'hampta menyversion
         checkmeny = hamptaversion("DradariaMENY")
 
@@ -26,7 +26,7 @@ Public Class Startmeny
 
         End If
         Cursor.Current = Cursors.Default
-        If KlientID <> "LS" then
+        If KlientID <> "LS" Then
             hamptamessage()
         End If
         If KlientID = "LS" Then
@@ -62,7 +62,7 @@ Public Class Startmeny
         Dim Test As Date = TdTb.Text
         Exit Sub
 L0:
-        TdTb.text = Format(Now, "yyyy-MM-dd")
+        TdTb.Text = Format(Now, "yyyy-MM-dd")
         today =Format(Now, "yyyy-MM-dd")
     End Sub
 
@@ -75,12 +75,8 @@ L0:
     End Sub
     Public Function hamptaversion(ByVal kod As String)
         Dim Logindatavadmin As String = "DradariaODBC"
-        ' The password is the settings file's, as for every other connection.
-        Dim pwddatavadmin As String = odbclosen
         Dim hittad As Object = ""
 
-        Dim mydatabase As String
-        Dim mypassword As String
         Dim myconnectionstring As String
         Dim MyConnection As Odbc.OdbcConnection
         Dim Dr As Data.Odbc.OdbcDataReader
@@ -88,12 +84,9 @@ L0:
         Dim SqlCmd As String
 
 
-        mydatabase = Logindatavadmin
-        mypassword = pwddatavadmin
-
-
-        myconnectionstring = "DSN=" & mydatabase & "; Database=SiteInfo" & ";Uid=v2000" _
-            & ";Pwd=" & mypassword
+        ' The password is the settings file's, as for every other connection.
+        myconnectionstring = "DSN=" & Logindatavadmin & "; Database=SiteInfo" & ";Uid=v2000" _
+            & ";Pwd=" & odbclosen
         MyConnection = New Data.Odbc.OdbcConnection(myconnectionstring)
 
         MyConnection.Open()
@@ -103,18 +96,14 @@ L0:
 
         SqlCmd = SqlCmd & " Programnamn = ?  "
 
-        Dim SqlQueryDR As Integer
-
         MyCommand = New Data.Odbc.OdbcCommand(SqlCmd, MyConnection)
         MyCommand.Parameters.AddWithValue("?", kod)
         Dr = MyCommand.ExecuteReader(CommandBehavior.CloseConnection)
-        SqlQueryDR = 1
         If Dr.HasRows = False Then
 
         Else
             Do While Dr.Read()
                 hittad = Dr("AktuellVersion")
-                SqlQueryDR = SqlQueryDR + 1
             Loop
 
         End If
@@ -122,14 +111,14 @@ L0:
         Return hittad
 
     End Function
-    Public shared Sub lasmenyversion()
+    Public Shared Sub lasmenyversion()
         Try
             ' Open the file to read from.
             Using sr As New System.IO.StreamReader(sokvag & "MenyInfo.cfg")
                 Dim s As String
                 Do
                     s = sr.ReadLine()
-                    Dim test As String = parserad(s)
+                    parserad(s)
 
                 Loop Until s Is Nothing
             End Using
@@ -145,10 +134,6 @@ L0:
         On Error GoTo UpdateError
         Dim ftpfullpath As String
         Dim ftplokalpath As String
-        ' Set message.
-        Dim msg As String = "Vill du verkligen uppdatera DradariaMeny programet ?"
-        Dim msg2 As String = "OBS:Se till att inte programet körs!!"
-        Dim msgboxstyl As MessageBoxButtons = MessageBoxButtons.OKCancel
         ftpfullpath = "ftp://ftp.updates.example/downloads/DradariaMeny.exe"
         ftplokalpath = sokvag & "\DradariaMeny.exe"
         Dim request As FtpWebRequest = CType(WebRequest.Create(ftpfullpath), FtpWebRequest)
@@ -189,11 +174,8 @@ UpdateError:
         Dim Dateftom As String = ""
         Dim Datetom As String = ""
         Dim tididag As String
-        Dim Om As Integer
 
 
-        Dim mydatabase As String
-        Dim mypassword As String
         Dim myconnectionstring As String
         Dim MyConnection As Odbc.OdbcConnection
         Dim Dr As Data.Odbc.OdbcDataReader
@@ -201,12 +183,8 @@ UpdateError:
         Dim SqlCmd As String
 
 
-        mydatabase = MDlib.odbcsourcer
-        mypassword = MDlib.odbclosen
-
-
-        myconnectionstring = "DSN=" & mydatabase & "; Database=SiteInfo" & ";Uid=v2000" _
-            & ";Pwd=" & mypassword
+        myconnectionstring = "DSN=" & MDlib.odbcsourcer & "; Database=SiteInfo" & ";Uid=v2000" _
+            & ";Pwd=" & MDlib.odbclosen
         MyConnection = New Data.Odbc.OdbcConnection(myconnectionstring)
 
         MyConnection.Open()
@@ -216,21 +194,18 @@ UpdateError:
 
         SqlCmd = SqlCmd & " Mottagare = ?  "
 
-        Dim SqlQueryDR As Integer
-
         MyCommand = New Data.Odbc.OdbcCommand(SqlCmd, MyConnection)
         MyCommand.Parameters.AddWithValue("?", MDlib.KlientID)
         Dr = MyCommand.ExecuteReader(CommandBehavior.CloseConnection)
-        SqlQueryDR = 1
         If Dr.HasRows = False Then
             MyConnection.Close()
             Exit Sub
 
         Else
             Do While Dr.Read()
-                Meddelande = CType(Dr("Meddelande"), String)
-                Dateftom = CType(Dr("DateFrom"), String)
-                Datetom = CType(Dr("DateTom"), String)
+                Meddelande = Dr("Meddelande")
+                Dateftom = Dr("DateFrom")
+                Datetom = Dr("DateTom")
             Loop
 
         End If
@@ -242,7 +217,7 @@ UpdateError:
         Dim icon As MessageBoxIcon = MessageBoxIcon.Information
 
         If tididag >= Dateftom And tididag <= Datetom Then
-            Om = MessageBox.Show(Meddelande, titel, buttons, icon)
+            MessageBox.Show(Meddelande, titel, buttons, icon)
             Return
 
         End If
@@ -251,12 +226,6 @@ UpdateError:
     Public Sub uppdateramenytext()
         Dim ftpfullpath As String
         Dim ftplokalpath As String
-        ' Set message.
-        Dim msg As String = "Vill du verkligen uppdatera DradariaMeny programet ?"
-        Dim msg2 As String = "OBS:Se till att inte programet körs!!"
-        Dim MsgboxResult As DialogResult
-        Dim msgboxstyl As MessageBoxButtons = MessageBoxButtons.OKCancel
-
         ftpfullpath = "ftp://ftp.updates.example/downloads/MENULS.txt"
         ftplokalpath = MDlib.sokvag & "\MENU.txt"
         Dim request As FtpWebRequest = CType(WebRequest.Create(ftpfullpath), FtpWebRequest)
