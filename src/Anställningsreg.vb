@@ -121,8 +121,7 @@ Public Class Anställningsreg
         databas.Text = "Databasnamn:" & databasnamn
         Gnamn.Text = Firmanamn
 
-        Dim slutet As String
-        slutet = hamptaanstalld("Start")
+        hamptaanstalld("Start")
         skrivatillform()
     End Sub
 

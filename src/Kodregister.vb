@@ -124,15 +124,11 @@ Public Class Kodregister
     End Sub
 
     Private Sub Kodregister_Activated(sender As Object, e As EventArgs) Handles Me.Activated
-        Dim uttryck As String
-        Dim uttrycknr As String
-
         ' When the code list was the previous form, it is closed and hamptakoder is called with
         ' "LikaNr". Clearing fran makes later activations only repaint the fields.
         If fran = "Kodlista" Then
             KodlistaF.Close()
-            uttrycknr = kkodid
-            uttryck = hamptakoder("LikaNr")
+            hamptakoder("LikaNr")
         End If
         fran = ""
         skrivatillform()
@@ -155,8 +151,7 @@ Public Class Kodregister
         Gnamn.Text = Firmanamn
 
 
-        Dim slutet As String
-        slutet = hamptakoder("Start")
+        hamptakoder("Start")
 
         skrivatillform()
 
@@ -169,10 +164,9 @@ Public Class Kodregister
 
     Private Sub KkodIDTB_KeyUp(sender As Object, e As KeyEventArgs) Handles KkodIDTB.KeyUp
         On Error Resume Next
-        Dim uttryck As String
 
         If e.KeyCode = Keys.Enter Then
-            uttryck = hamptakoder("LikaNr")
+            hamptakoder("LikaNr")
             skrivatillform()
         End If
 
@@ -188,10 +182,9 @@ Public Class Kodregister
 
     Private Sub kkodnamnTB_KeyUp(sender As Object, e As KeyEventArgs) Handles kkodnamnTB.KeyUp
         On Error Resume Next
-        Dim uttryck As String
 
         If e.KeyCode = Keys.Enter Then
-            uttryck = hamptakoder("LikaNamn")
+            hamptakoder("LikaNamn")
             skrivatillform()
         End If
     End Sub
@@ -226,9 +219,7 @@ Public Class Kodregister
     Private Sub Bak_Click(sender As Object, e As EventArgs) Handles Bak.Click
         On Error Resume Next
 
-        Dim uttryck As String
-
-        uttryck = hamptakoder("Bak")
+        hamptakoder("Bak")
         skrivatillform()
 
     End Sub
@@ -236,9 +227,7 @@ Public Class Kodregister
     Private Sub Fram_Click(sender As Object, e As EventArgs) Handles Fram.Click
         On Error Resume Next
 
-        Dim uttryck As String
-
-        uttryck = hamptakoder("Fram")
+        hamptakoder("Fram")
         skrivatillform()
 
     End Sub
@@ -346,7 +335,7 @@ SparaFel:
 
         decrad = decrad + 50
 
-        e.Graphics.DrawString("KodID:", SmallFontB, BlackFont, 40, decrad)
+        e.Graphics.DrawString("KodID:", SmallFontB, BlackFont, fromrad, decrad)
         e.Graphics.DrawString("Kodnamn", SmallFontB, BlackFont, 100, decrad)
         e.Graphics.DrawString("Antal", SmallFontB, BlackFont, 242, decrad)
         e.Graphics.DrawString("ápris", SmallFontB, BlackFont, 327, decrad)
@@ -375,7 +364,7 @@ SparaFel:
                     e.HasMorePages = True
                     Exit While
                 End If
-                e.Graphics.DrawString(kkodid, SmallFontR, BlackFont, 40, decrad)
+                e.Graphics.DrawString(kkodid, SmallFontR, BlackFont, fromrad, decrad)
                 e.Graphics.DrawString(kkodnamn, SmallFontR, BlackFont, 100, decrad)
                 ' "#####" prints no digit for zero: 0 gives "", and 12.4 gives "12".
                 e.Graphics.DrawString(rightpad(Format(kantal, "#####")), SmallFontR, BlackFont, 190, decrad)
@@ -422,15 +411,15 @@ SparaFel:
         Dim konstr As String
         Dim cnn As OdbcConnection
         Dim SQL As String
-        Dim floras As String
+        Dim fraga As String
         Dim svara As DialogResult
 
-        floras = "Vill du verkligen radera detta kodid permanent ?"
+        fraga = "Vill du verkligen radera detta kodid permanent ?"
 
         Dim kodid As String
         kodid = kkodid
 
-        svara = MessageBox.Show(floras, "Kontrollfråga", MessageBoxButtons.OKCancel)
+        svara = MessageBox.Show(fraga, "Kontrollfråga", MessageBoxButtons.OKCancel)
         If svara = Windows.Forms.DialogResult.OK Then
 
             konstr = "DSN=" & odbcsourcer & "; Database=" & databasnamn & ";Uid=v2000;Pwd=" & odbclosen
