@@ -285,9 +285,9 @@ Module MDlib
     ''' </summary>
     Function rightpad(ByVal siff As String)
         If CDbl(siff) > 999 Then
-            rightpad = siff.padleft(21 - siff.Length)
+            rightpad = siff.PadLeft(21 - siff.Length)
         Else
-            rightpad = siff.padleft(20 - siff.Length)
+            rightpad = siff.PadLeft(20 - siff.Length)
         End If
     End Function
     ''' <summary>
@@ -440,18 +440,7 @@ Module MDlib
 
         If myReader.HasRows = False Then
             ' Built and display the message box.
-            Dim Message, Title As String
-            Dim Knappar As MessageBoxButtons = MessageBoxButtons.OK
-
-            Message = "Posten finns inte" ' Set prompt.
-            Title = "Upplysning" ' Set title.
-            Dim Svar As DialogResult
-            ' Display message.
-            Svar = MessageBox.Show(Message, Title, Knappar)
-            If Svar = DialogResult.OK Then
-                GoTo avsluta
-            End If
-
+            MessageBox.Show("Posten finns inte", "Upplysning", MessageBoxButtons.OK)
         Else
             myReader.Read()
             aanstnr = nullhantering(myReader("anstnr"), "S")
@@ -492,7 +481,6 @@ Module MDlib
             afronorsak = nullhantering(myReader("fronorsak"), "S")
             aannat = nullhantering(myReader("annat"), "S")
         End If
-avsluta:
         myConn.Close()
 
 
@@ -608,7 +596,6 @@ avsluta:
     ''' another station still held it after the fifth try.
     ''' </summary>
     Function LockNumber(ByVal nummerSerie As String)
-        Dim Status As String = ""
         Dim i As Integer = 0
 
         Dim myConn As ODBC.ODBCConnection
@@ -620,16 +607,7 @@ avsluta:
 
             myConn.Open()
 
-            Dim strFieldList As String
-            Dim strValueList As String ' All of the values that correspond to the field list.
-
-            ' Always build the field list and values list together
-            ' so that the fields and values are matched correctly!
             sSQL = "Update nummerserier "
-
-            strFieldList = ""
-            strValueList = ""
-
 
             ' The update matches this client's series only while it is not locked.
             sSQL &= "SET Status = 'Locked' "
@@ -662,8 +640,6 @@ avsluta:
                 nummer = nullhantering(myReader("next1"), "S")
             End If
             myConn.Close()
-
-            myConn.Close()
             wait(1)
         Next
 
@@ -681,16 +657,7 @@ avsluta:
 
         myConn.Open()
 
-        Dim strFieldList As String
-        Dim strValueList As String ' All of the values that correspond to the field list.
-
-        ' Always build the field list and values list together
-        ' so that the fields and values are matched correctly!
         sSQL = "Update nummerserier "
-
-        strFieldList = ""
-        strValueList = ""
-
 
         ' Like the lock, this matches this client's series only.
         sSQL &= "SET Status = 'Unlocked' "
@@ -725,7 +692,6 @@ avsluta:
         intjdagar = dagar / 365 * 25
 
         Dim sgrunden As Double
-        Dim kostnad As Double
 
         Dim myConnbn As ODBC.ODBCConnection
         Dim sSQLbn As String
@@ -761,7 +727,6 @@ avsluta:
         ' last group read.
         While myReaderbn.Read()
             ksemestertyp = nullhantering(myReaderbn("ksemestertyp"), "S")
-            kostnad = nullhantering(myReaderbn("summabelopp"), "T")
             If ksemestertyp = "Semestergrundande" Then
                 sgrunden = nullhantering(myReaderbn("summabelopp"), "T")
             End If
@@ -865,16 +830,16 @@ visaposten:
     ''' </summary>
     Function gettimestamp()
 
-        Dim dummy As Object
+        Dim stampel As String
 
-        dummy = CStr(System.DateTime.Now.Ticks)
-        Do While dummy <= timedummy
-            dummy = CStr(System.DateTime.Now.Ticks)
-            If dummy > timedummy Then Exit Do
+        stampel = CStr(System.DateTime.Now.Ticks)
+        Do While stampel <= timedummy
+            stampel = CStr(System.DateTime.Now.Ticks)
+            If stampel > timedummy Then Exit Do
         Loop
-        timedummy = dummy
+        timedummy = stampel
 
-        Return dummy
+        Return stampel
     End Function
     ''' <summary>
     ''' Pauses by polling Timer, while DoEvents keeps handling window messages. Other event handlers
