@@ -264,8 +264,11 @@ SparaFel:
 
     Private Sub FörhandsgranskningToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FörhandsgranskningToolStripMenuItem.Click
         On Error Resume Next
+        ' Mono's preview leaves its own print controller on the document, so the printer's is put back.
+        Dim styrning = PrintDocument1.PrintController
         PrintPreviewDialog1.Document = PrintDocument1
         PrintPreviewDialog1.ShowDialog()
+        PrintDocument1.PrintController = styrning
     End Sub
 
     Private Sub DirektUtskriftToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DirektUtskriftToolStripMenuItem.Click
@@ -384,10 +387,13 @@ SparaFel:
 
     Private Sub VäljskrivareToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VäljskrivareToolStripMenuItem.Click
         On Error Resume Next
+        ' Mono's print dialog wraps the document's print controller in a new one, so the first is put back.
+        Dim styrning = PrintDocument1.PrintController
         PrintDialog1.Document = PrintDocument1
         If PrintDialog1.ShowDialog() = DialogResult.OK Then
             PrintDocument1.Print()
         End If
+        PrintDocument1.PrintController = styrning
 
     End Sub
 

@@ -45,15 +45,24 @@ Module Hjalp
         If fel IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(fel).Throw()
     End Sub
 
+    ''' <summary>The dialogs shown at the last tick; a dialog is answered a tick after it shows, once it has drawn.</summary>
+    Private Visade As New List(Of Form)
+
     Private Sub Svara(sender As Object, e As EventArgs)
+        Dim nyss As New List(Of Form)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.Modal AndAlso f.Visible Then
+                If Not Visade.Contains(f) Then
+                    nyss.Add(f)
+                    Continue For
+                End If
                 Dim text = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f)
                 Dialoger.Add(f.Text & "|" & text)
                 Dim knapp = Knappar(f).FirstOrDefault(Function(b) b.Text = Svar)
                 If knapp IsNot Nothing Then knapp.PerformClick() Else f.Close()
             End If
         Next
+        Visade = nyss
     End Sub
 
     Private Function Knappar(c As Control) As IEnumerable(Of Button)
